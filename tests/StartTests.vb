@@ -18,6 +18,6 @@ Public Class StartTests
         End Try
 
         Assert.Contains("radarimage", notes)
-        Assert.True(Directory.Exists(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "radarimage")))
+        Assert.True(Directory.Exists(TestSite.ImageFolder))
     End Sub
 End Class

@@ -7,6 +7,7 @@
 Friend Module TestSite
     Friend ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
     Friend ReadOnly Proxy As New WebProxy("http://127.0.0.1:" & FreePort())
+    Friend ReadOnly ImageFolder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "radarimage")
 
     Sub New()
         Directory.CreateDirectory(Path.Combine(Folder, "products"))
@@ -53,13 +54,13 @@ Friend Module TestSite
     Friend Function OpenForm() As websitemonitor
         OpenForm = New websitemonitor()
         OpenForm.Show()
-        For Each saved As String In Directory.GetFiles(Path.GetDirectoryName(SavedImage(0)))
+        For Each saved As String In Directory.GetFiles(ImageFolder)
             File.Delete(saved)
         Next
     End Function
 
     Friend Function SavedImage(ByVal n As Integer) As String
-        Return Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "radarimage", "radar" & n & ".gif")
+        Return Path.Combine(ImageFolder, "radar" & n & ".gif")
     End Function
 
     ''' <summary>"red" or "blue": saving as GIF shifts the exact colour a little.</summary>
