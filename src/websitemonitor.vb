@@ -4,7 +4,7 @@ Imports System.IO
 Public Class websitemonitor
     Dim startmonitor As Integer
     ''' <summary>
-    ''' Slots 0 to 250, so up to 251 images.
+    ''' Slots 0 to 250 at first; webcallnow adds a slot when a new image needs one.
     ''' </summary>
     Dim radarpic(250) As Image
     Dim picshow, picnum, picnumd As Integer
@@ -35,14 +35,15 @@ Public Class websitemonitor
             'receive the source code of the web page
             Try
                 Dim HRQUEST As HttpWebRequest = DirectCast(HttpWebRequest.Create(weburl), HttpWebRequest)
-                Dim HRESP As WebResponse = HRQUEST.GetResponse()
-                Dim reader As New StreamReader(HRESP.GetResponseStream())
+                Using HRESP As WebResponse = HRQUEST.GetResponse()
+                    Dim reader As New StreamReader(HRESP.GetResponseStream())
 
-                'Read the HTML source to string
-                sourceString = reader.ReadToEnd()
+                    'Read the HTML source to string
+                    sourceString = reader.ReadToEnd()
 
-                'Close everything
-                reader.Close()
+                    'Close everything
+                    reader.Close()
+                End Using
 
             Catch ex As Exception
                 TextBox3.Text = "internet not working  " & ex.ToString
@@ -79,9 +80,11 @@ Public Class websitemonitor
             ' value, so nothing new is fetched.
             If picnum = 0 Or imaget <> imageadd Then
                 imaget = imageadd
+                If picnum > UBound(radarpic) Then ReDim Preserve radarpic(picnum)
                 imagereceive(imageadd, picnum)
-                ' picnum is the next free slot in radarpic and the count of images taken so far.
-                picnum = picnum + 1
+                ' picnum is the next free slot in radarpic and the count of images taken so far, so
+                ' it moves on only when the image arrived.
+                If Not radarpic(picnum) Is Nothing Then picnum = picnum + 1
             End If
         End If
     End Sub
@@ -101,8 +104,9 @@ Public Class websitemonitor
                 rsp = req.GetResponse()
                 ms = New MemoryStream()
                 CopyData(rsp.GetResponseStream(), ms)
-                'convert the received stream into image
-                radarpic(picnum) = Image.FromStream(ms)
+                'convert the received stream into image, on a stream of its own that stays open
+                'for as long as the image, since ms is closed below
+                radarpic(picnum) = Image.FromStream(New MemoryStream(ms.ToArray()))
 
                 displayimage.Image = radarpic(picnum)
                 picnums = picnum

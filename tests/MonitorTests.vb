@@ -20,6 +20,20 @@ Public Class MonitorTests
     End Sub
 
     <Fact>
+    Public Sub StartKeepsTakingNewImagesPastTheFirst251()
+        Using form As websitemonitor = TestSite.OpenForm(), closer As New Timer With {.Interval = 1000}
+            ' Closes the error dialog that an image with no slot would show.
+            AddHandler closer.Tick, Sub() If Application.OpenForms.Count > 1 Then Application.OpenForms(1).Close()
+            closer.Start()
+            For n As Integer = 0 To 251
+                TestSite.WritePage(1 + n Mod 2)
+                form.Button1.PerformClick()
+            Next
+            Assert.Equal("blue", TestSite.SavedColour(251))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub StartWhereNothingAnswersSaysTheInternetIsNotWorking()
         Using form As websitemonitor = TestSite.OpenForm()
             form.TextBox1.Text = "http://127.0.0.1:" & TestSite.FreePort() & "/products/IDR233.shtml"
