@@ -95,7 +95,6 @@ Public Class websitemonitor
     ''' </summary>
     Private Sub imagereceive(ByVal imageadd, ByVal picnum)
         Dim fileName As String
-        Dim picnums As String
 
         Try
             req = WebRequest.Create(imageadd)
@@ -109,10 +108,9 @@ Public Class websitemonitor
                 radarpic(picnum) = Image.FromStream(New MemoryStream(ms.ToArray()))
 
                 displayimage.Image = radarpic(picnum)
-                picnums = picnum
                 ' The file name follows the array slot, so slot 3 is saved as radar3.gif. A later
                 ' run starts again at 0 and overwrites earlier files.
-                fileName = "radar" & picnums & ".gif"
+                fileName = "radar" & picnum & ".gif"
                 filepath = System.IO.Path.Combine(My.Computer.FileSystem.SpecialDirectories.MyDocuments, "radarimage")
                 filepath = System.IO.Path.Combine(filepath, fileName)
                 displayimage.Image.Save(filepath, System.Drawing.Imaging.ImageFormat.Gif)
